@@ -112,25 +112,24 @@ Public Class AutoDiceTests
         End Using
     End Sub
 
-    'The window's own timer, with a count of its ticks.
-    Private Shared Function Ticking(ByVal window As AutoDice, ByVal ticks As Action) As Timers.Timer
+    'Rolls with "Animate?" checked; returns how many times the form's own timer ticked before it stopped.
+    Private Shared Function AnimatedTicks(ByVal window As AutoDice) As Integer
         Dim t As Timers.Timer = GetType(AutoDice).GetField("t", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)
-        AddHandler t.Elapsed, Sub() ticks()
-        Return t
+        Dim ticks As Integer
+        AddHandler t.Elapsed, Sub() Interlocked.Increment(ticks)
+        window.Button1.PerformClick()
+        Assert.True(t.Enabled)
+        Assert.True(WaitFor(Function() Not t.Enabled))
+        Thread.Sleep(500)
+        Return ticks
     End Function
 
     <Fact>
     Public Sub AnimatedRollDrawsTenFacesAndStops()
         Using window = Shown()
             Assert.True(WaitFor(Function() Form.ActiveForm Is window))
-            Dim ticks As Integer
-            Dim t = Ticking(window, Sub() Interlocked.Increment(ticks))
             Dim before = Images(window)
-            window.Button1.PerformClick()
-            Assert.True(t.Enabled)
-            Assert.True(WaitFor(Function() Not t.Enabled))
-            Thread.Sleep(500)
-            Assert.Equal(10, ticks)
+            Assert.Equal(10, AnimatedTicks(window))
             Assert.NotSame(before(0), window.Die1.Image)
             Assert.InRange(FaceOf(window.Die1.Image), 1, 6)
         End Using
@@ -147,12 +146,7 @@ Public Class AutoDiceTests
             activations = 0
             window.Activate()
             Assert.True(WaitFor(Function() activations = 1))
-            Dim ticks As Integer
-            Dim t = Ticking(window, Sub() Interlocked.Increment(ticks))
-            window.Button1.PerformClick()
-            Assert.True(WaitFor(Function() Not t.Enabled))
-            Thread.Sleep(500)
-            Assert.Equal(10, ticks)
+            Assert.Equal(10, AnimatedTicks(window))
         End Using
     End Sub
 
