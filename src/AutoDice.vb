@@ -2,7 +2,7 @@ Imports System.Timers
 
 Public Class AutoDice
     Dim roll As Integer
-    Dim t As New System.Timers.Timer
+    Dim t As New System.Timers.Timer With {.SynchronizingObject = Me}
     Dim timesSet As Integer
 
     ''' <summary>
@@ -68,6 +68,10 @@ Public Class AutoDice
         If num = 4 Then
             Die4.Visible = True
         End If
+    End Sub
+
+    Private Sub AutoDice_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+        t.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Button1.Click

@@ -112,11 +112,11 @@ Public Class AutoDiceTests
         End Using
     End Sub
 
-    'Rolls with "Animate?" checked; returns how many times the form's own timer ticked before it stopped.
+    'Rolls with "Animate?" checked; returns how many times the form's own timer ticked on the window's thread before it stopped.
     Private Shared Function AnimatedTicks(ByVal window As AutoDice) As Integer
         Dim t As Timers.Timer = GetType(AutoDice).GetField("t", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(window)
         Dim ticks As Integer
-        AddHandler t.Elapsed, Sub() Interlocked.Increment(ticks)
+        AddHandler t.Elapsed, Sub() If Not window.InvokeRequired Then Interlocked.Increment(ticks)
         window.Button1.PerformClick()
         Assert.True(t.Enabled)
         Assert.True(WaitFor(Function() Not t.Enabled))
